@@ -142,7 +142,7 @@ Friend Class EditMenu
 			If _IsEditable(ctl) Then
 				' Only text on the clipboard enables Paste. Other formats, such as an image alone,
 				' give False.
-				Can_Paste = Clipboard.GetDataObject.GetDataPresent(DataFormats.Text)
+				Can_Paste = Clipboard.ContainsData(DataFormats.Text)
 			End If
 		Catch ex As Exception
 			Call ErrorEx.Handler(ex, Err.Number, Err.Description, Err.Source)

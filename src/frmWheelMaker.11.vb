@@ -11,9 +11,6 @@ Partial Friend Class frmWheelMaker
 	Inherits System.Windows.Forms.Form
 
 
-    Private Const _Version401 As String = "4.01 © 2003 Northfield Cycleworks"
-
-
     Private Sub WriteData(ByRef strFileName As String)
         Common.MousePointerBusy(True)
         Dim xmlNodeCurrent As XmlNode

@@ -4,8 +4,6 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class frmWheelMaker
     Inherits System.Windows.Forms.Form
 
-    Public Shared DefInstance As frmWheelMaker
-
     Private Sub lblRimAsymmetricalOffset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblRimAsymmetricalOffset.Click
         Dim strInput As String
         Try
