@@ -1,0 +1,66 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the modal dialogs that the program opens during a test (message boxes, input boxes,
+''' previews) and keeps their texts. A dialog with no answer queued is cancelled, which never ends
+''' the program.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+    Friend ReadOnly Texts As New List(Of String)
+    Private ReadOnly _answers As New Queue(Of Object)
+    Private _last As Form
+    Private WithEvents _timer As New Timer With {.Interval = 50}
+
+    Friend Sub New(ParamArray answers() As Object)
+        For Each reply In answers
+            _answers.Enqueue(reply)
+        Next
+        _timer.Start()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs) Handles _timer.Tick
+        Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot _last)
+        If dialog Is Nothing Then Return
+        _last = dialog
+        Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim label = dialog.Controls.OfType(Of Label)().FirstOrDefault()
+        Texts.Add(If(message IsNot Nothing, CStr(message.GetValue(dialog)), If(label IsNot Nothing, label.Text, dialog.Text)))
+        Dim reply As Object = If(_answers.Count > 0, _answers.Dequeue(), DialogResult.Cancel)
+        If TypeOf reply Is String Then
+            dialog.Controls.OfType(Of TextBox)().First().Text = CStr(reply)
+            reply = DialogResult.OK
+        End If
+        dialog.DialogResult = CType(reply, DialogResult)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _timer.Stop()
+    End Sub
+End Class
+
+''' <summary>Starts the program's main form as Main does, and reaches its private methods.</summary>
+Friend Module Program
+    Friend Const AppName As String = "Wheel Maker"
+    Friend Const KeySection As String = "Settings.NET"
+
+    ''' <summary>Creates and shows the main form; its Load runs as under Application.Run.</summary>
+    Friend Function Start() As frmWheelMaker
+        Dim form As New frmWheelMaker
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>Forgets every setting the program kept, as on a first run.</summary>
+    Friend Sub ClearSettings()
+        Try
+            DeleteSetting(AppName)
+        Catch
+        End Try
+    End Sub
+
+    Friend Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+End Module
