@@ -21,7 +21,7 @@ Module Common
             Dim lHandle As Integer
             Dim sNull As String
             lHandle = _GetDesktopWindow()
-            sNull = vbNullString
+            sNull = ""
             _ShellExecute(lHandle, sNull, url, sNull, sNull, 1)
         Catch ex As Exception
             ErrorEx.Handler(ex, Err.Number, Err.Description, Err.Source)

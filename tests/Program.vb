@@ -64,3 +64,36 @@ Friend Module Program
         Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Function
 End Module
+
+''' <summary>
+''' A stand-in for xdg-open or a help viewer: a script that writes down what it is handed, so a
+''' test can read what the program asked it to open.
+''' </summary>
+Friend Class Opener
+    Friend ReadOnly Script As String
+
+    Friend Sub New(name As String)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "opener")
+        IO.Directory.CreateDirectory(folder)
+        Script = IO.Path.Combine(folder, name)
+        IO.File.WriteAllText(Script, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & Script & ".txt""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Script).WaitForExit()
+        IO.File.Delete(Script & ".txt")
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(folder) Then
+            Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+    End Sub
+
+    ''' <summary>What the script was last handed, waiting a few seconds for it to run.</summary>
+    Friend Function Opened() As String
+        For i = 1 To 100
+            If IO.File.Exists(Script & ".txt") AndAlso IO.File.ReadAllText(Script & ".txt").EndsWith(vbLf) Then
+                Dim text = IO.File.ReadAllText(Script & ".txt").TrimEnd()
+                IO.File.Delete(Script & ".txt")
+                Return text
+            End If
+            Threading.Thread.Sleep(50)
+        Next
+        Return Nothing
+    End Function
+End Class

@@ -1,0 +1,55 @@
+Public Class HelpTests
+    <Fact>
+    Public Sub WebLinksHandTheirAddressToTheOpener()
+        ClearSettings()
+        Dim opener As New Opener("xdg-open")
+        Using dialogs As New Dialogs()
+            Dim form = Start()
+            form.mnuHelpTalbeNor.PerformClick()
+            Assert.Equal("http://www.vendor.example", opener.Opened())
+            form.mnuHelpOrderNow.PerformClick()
+            Assert.Equal("http://www.vendor.example/en/wheelmak/ordernow.htm", opener.Opened())
+            form.mnuHelpCheckForUpdates.PerformClick()
+            Assert.StartsWith("http://www.vendor.example/apps/update.asp?Product=Wheel+Maker&Platform=Windows%2ENET&Version=4%2E1%2E0+DEMO", opener.Opened())
+            Assert.Single(dialogs.Texts)
+            form.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HelpContentsOpensTheHelpPageInTheViewer()
+        ClearSettings()
+        Dim viewer As New Opener("viewer")
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer.Script)
+        Using dialogs As New Dialogs()
+            Dim form = Start()
+            form.mnuHelpContents.PerformClick()
+            Assert.Equal("WheelMaker_Help.htm", viewer.Opened())
+            Assert.True(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "WheelMaker_Help.htm")))
+            form.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnErrorIsLoggedWithTheSystemFiguresAndReportedOnline()
+        ClearSettings()
+        Dim opener As New Opener("xdg-open")
+        Dim log = IO.Path.Combine(Application.StartupPath, "error.log")
+        IO.File.Delete(log)
+        Using dialogs As New Dialogs(DialogResult.Cancel, DialogResult.Yes, DialogResult.Yes, "me@example.org")
+            Dim form = Start()
+            Run(form, "OpenFile", "/nonexistent/wheel.bwm")
+            Assert.Contains("Do you wish to continue?", dialogs.Texts(1))
+            Dim text = IO.File.ReadAllText(log)
+            Assert.Matches("Physical Memory Total : [1-9][0-9]*MB", text)
+            Assert.Matches("Computer System : \S", text)
+            Assert.Contains("Error Message : Could not find", text)
+            Assert.Contains("Response : Yes", text)
+            Dim report = opener.Opened()
+            Assert.StartsWith("http://www.talbenor.example/apps/errorex.asp?app=Wheel Maker version 4.1.0 DEMO&os=", report)
+            Assert.EndsWith("&ea=me%40example%2Eorg", report)
+            Assert.Equal("File not found: /nonexistent/wheel.bwm", dialogs.Texts(4))
+            form.Hide()
+        End Using
+    End Sub
+End Class
