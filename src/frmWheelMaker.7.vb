@@ -2481,6 +2481,8 @@ Partial Friend Class frmWheelMaker
         Me.ButtonBar.Size = New System.Drawing.Size(370, 26)
         Me.ButtonBar.TabIndex = 2
         Me.ButtonBar.Wrappable = False
+        ' Unlike Windows' toolbar, Mono's takes the focus when clicked, so the Edit buttons would act on the toolbar.
+        GetType(Control).GetMethod("SetStyle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me.ButtonBar, New Object() {ControlStyles.Selectable, False})
         '
         'ButtonNew
         '

@@ -41,6 +41,15 @@ Public Class EditMenuTests
 
             form.mnuEditSelectAll.PerformClick()
             Assert.Equal(" ", box.SelectedText)
+
+            ' The toolbar: its buttons follow the focused box, and clicking it leaves the focus there.
+            Run(form, "ButtonTimers_Tick", Nothing, EventArgs.Empty)
+            Assert.True(form.ButtonDelete.Enabled)
+            Assert.False(form.ButtonBar.CanSelect)
+            Run(form.ButtonBar, "OnButtonClick", New ToolBarButtonClickEventArgs(form.ButtonDelete))
+            Assert.Equal("", box.Text)
+            Run(form, "ButtonTimers_Tick", Nothing, EventArgs.Empty)
+            Assert.False(form.ButtonDelete.Enabled)
             form.Hide()
         End Using
     End Sub
