@@ -79,15 +79,15 @@ Friend Class MostRecentlyUsed
 			j = 0
 			For i = 1 To _iNumMRUs
 				sTemp = GetSetting(AppName, KEYSECTION, MRU_KEY & i, "(none)")
-				_sFileName(i) = sTemp
 
 				'Make sure the file still exists!
 				If FileExists(sTemp) Then
-					' j counts only files that still exist, so captions are numbered without gaps.
-					' The slot index i still follows the saved order.
+					' j counts only files that still exist, so they fill slots 1 to j without gaps,
+					' in the saved order, as GetMRUFileName and InsertMRUList expect.
 					j = j + 1 'Only increment counter if the file exists
-					mnu(i).Text = "&" & j & " " & ShortenFilename(sTemp, MRU_FILELENGTH)
-					mnu(i).Visible = True
+					_sFileName(j) = sTemp
+					mnu(j).Text = "&" & j & " " & ShortenFilename(sTemp, MRU_FILELENGTH)
+					mnu(j).Visible = True
 				End If
 			Next i
 

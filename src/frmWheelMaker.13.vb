@@ -182,13 +182,13 @@ Partial Friend Class frmWheelMaker
         End Try
     End Sub
     ''' <summary>
-    ''' This returns the part after the last backslash. For example, "\data\front.whl" has its
-    ''' last backslash at position 6, so Mid takes 9 characters from position 7, giving
-    ''' "front.whl". A name with no backslash is returned whole.
+    ''' This returns the part after the last path separator (a backslash on Windows, a slash under
+    ''' Mono). For example, "\data\front.whl" has its last separator at position 6, so Mid takes 9
+    ''' characters from position 7, giving "front.whl". A name with no separator is returned whole.
     ''' </summary>
     Private Function FileTitle() As String
         If _strCurrentFilename <> "" Then
-            FileTitle = Mid(_strCurrentFilename, InStrRev(_strCurrentFilename, "\") + 1, Len(_strCurrentFilename) - InStrRev(_strCurrentFilename, "\"))
+            FileTitle = Mid(_strCurrentFilename, InStrRev(_strCurrentFilename, IO.Path.DirectorySeparatorChar) + 1, Len(_strCurrentFilename) - InStrRev(_strCurrentFilename, IO.Path.DirectorySeparatorChar))
         Else
             FileTitle = ""
         End If

@@ -9,7 +9,7 @@ Friend Class Dialogs
     Implements IDisposable
     Friend ReadOnly Texts As New List(Of String)
     Private ReadOnly _answers As New Queue(Of Object)
-    Private _last As Form
+    Private _last, _seen As Form
     Private WithEvents _timer As New Timer With {.Interval = 50}
 
     Friend Sub New(ParamArray answers() As Object)
@@ -21,18 +21,37 @@ Friend Class Dialogs
 
     Private Sub Answer(sender As Object, e As EventArgs) Handles _timer.Tick
         Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot _last)
-        If dialog Is Nothing Then Return
+        ' A dialog is answered on the tick after it is first seen, once it has settled.
+        If dialog Is Nothing OrElse dialog IsNot _seen Then
+            _seen = dialog
+            Return
+        End If
         _last = dialog
+        AddHandler dialog.VisibleChanged, AddressOf Closed
         Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim label = dialog.Controls.OfType(Of Label)().FirstOrDefault()
         Texts.Add(If(message IsNot Nothing, CStr(message.GetValue(dialog)), If(label IsNot Nothing, label.Text, dialog.Text)))
         Dim reply As Object = If(_answers.Count > 0, _answers.Dequeue(), DialogResult.Cancel)
         If TypeOf reply Is String Then
-            dialog.Controls.OfType(Of TextBox)().First().Text = CStr(reply)
-            reply = DialogResult.OK
+            ' An input box's text box, or a file dialog's file name box, then its accepting button.
+            Dim box = Descendants(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
+            box.Text = CStr(reply)
+            dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.AcceptButton.PerformClick))
+        Else
+            dialog.DialogResult = CType(reply, DialogResult)
         End If
-        dialog.DialogResult = CType(reply, DialogResult)
     End Sub
+
+    ''' <summary>A dialog that closes may be shown again: it is then a new one to answer.</summary>
+    Private Sub Closed(sender As Object, e As EventArgs)
+        RemoveHandler _last.VisibleChanged, AddressOf Closed
+        _last = Nothing
+        _seen = Nothing
+    End Sub
+
+    Private Shared Function Descendants(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _timer.Stop()
