@@ -17,7 +17,10 @@ Friend Module TestRunner
                                   End Sub
             runner.OnExecutionComplete = Sub(info) finished.Set()
             runner.Start(parallel:=False)
-            finished.WaitOne()
+            If Not finished.WaitOne(TimeSpan.FromMinutes(10)) Then
+                Console.WriteLine("Tests stopped after 10 minutes: " & passed & " passed, " & failed & " failed")
+                Environment.Exit(1)
+            End If
             While runner.Status <> AssemblyRunnerStatus.Idle
                 Thread.Sleep(50)
             End While
