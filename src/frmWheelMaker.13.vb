@@ -288,8 +288,9 @@ Partial Friend Class frmWheelMaker
                     ' plotted further down do not widen these bounds.
                     For i = 0 To 5
                         _wm.Error_Code = 0 'clear error flag and get spoke length
-                        ' Each side uses its hub D value less the asymmetrical offset, and the
-                        ' spoke count is taken from cboSpokeCount.Tag rather than its text.
+                        ' As in Calculate, the left side uses its hub D value less the asymmetrical
+                        ' offset and the right side plus it, and the spoke count is taken from
+                        ' cboSpokeCount.Tag rather than its text.
                         s = _wm.SpokeLength(x, Common.CDblEx(lblHubALeftValue.Text), Common.CDblEx(lblHubDLeftValue.Text) - _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity (keep in memory)
                         ' r is kept because the stiffness on the next line depends on the
@@ -300,7 +301,7 @@ Partial Friend Class frmWheelMaker
                         leftstiffness = CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubALeftValue.Text), i, Common.CIntEx(cboSpokeCount.Tag), r))
 
                         _wm.Error_Code = 0 'clear error flag and get spoke length
-                        s = _wm.SpokeLength(x, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) - _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
+                        s = _wm.SpokeLength(x, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) + _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity (keep in memory)
                         r = _wm.TorsionalElasticity(s, Common.CDblEx(cboSpokeDiameter.Tag))
                         rightelasticity = CSng(r)
@@ -410,7 +411,7 @@ Partial Friend Class frmWheelMaker
                         'now do the same for TGrooveZeroLine
 
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity at this length 
-                        r = _wm.TorsionalElasticity(_wm.SpokeLength(x, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) - _wm.AsymmetricalOffset, cross, Common.CIntEx(cboSpokeCount.Tag)), Common.CDblEx(cboSpokeDiameter.Tag))
+                        r = _wm.TorsionalElasticity(_wm.SpokeLength(x, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) + _wm.AsymmetricalOffset, cross, Common.CIntEx(cboSpokeCount.Tag)), Common.CDblEx(cboSpokeDiameter.Tag))
                         TGrooveZeroLine(i).Y = gridbottom - ((gridbottom - gridheight) * CSng(r - TDiv) / (TEMax - TDiv))
                         _wm.Error_Code = 0 'clear error flag
                         TGrooveZeroLine(i).X = gridleft + ((gridwidth - gridleft) * CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubARightValue.Text), cross, Common.CIntEx(cboSpokeCount.Tag), r) / Tgridmajor))
