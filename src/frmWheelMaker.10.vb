@@ -52,17 +52,26 @@ Partial Friend Class frmWheelMaker
                 ' is already hundredths of an inch, so it compares directly with PageBounds.
                 ' Example: a page 850 wide with a clip width of 800 moves the left margin 25 to
                 ' the left.
-                If rectClipBounds.Width < eventArgs.PageBounds.Width Then
+                ' Mono's printer graphics report an empty clip, which says nothing about the margins.
+                If rectClipBounds.Width > 0 AndAlso rectClipBounds.Width < eventArgs.PageBounds.Width Then
                     'Attempt to center the page content
                     intLeftMargin -= (eventArgs.PageBounds.Width - CInt(rectClipBounds.Width)) \ 2
                 End If
 
                 'Set the units to "HundredthsOfAnInch."
-                .PageUnit = GraphicsUnit.Inch
+                ' Display is a hundredth of an inch on a preview; on a printer Mono places text in
+                ' points whatever the page unit, but follows a world transform, and points scaled by
+                ' 0.72 are hundredths of an inch. Mono drops strings drawn into a rectangle under
+                ' Inch with a 0.01 page scale.
                 ' MarginBounds and PageBounds come in hundredths of an inch. With this scale the
                 ' margins read above can be used as drawing coordinates without conversion, so all
                 ' offsets on this page are in hundredths of an inch.
-                .PageScale = 0.01F '= 0.01
+                If PrintDocument.PrintController.IsPreview Then
+                    .PageUnit = GraphicsUnit.Display
+                Else
+                    .PageUnit = GraphicsUnit.Point
+                    .ScaleTransform(0.72F, 0.72F)
+                End If
                 'Insure that empty space cannot be created in any orientation by setting the page scale
                 'to 100th of an inch. Use this additional scale factor and the measurements discussed
                 'above to compute where to draw the page content.
