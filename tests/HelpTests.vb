@@ -17,7 +17,7 @@ Public Class HelpTests
     End Sub
 
     <Fact>
-    Public Sub HelpContentsOpensTheHelpPageInTheViewer()
+    Public Sub HelpContentsOpensTheHelpPageInTheViewerAndAboutShowsTheVersion()
         ClearSettings()
         Dim viewer As New Opener("viewer")
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer.Script)
@@ -26,6 +26,9 @@ Public Class HelpTests
             form.mnuHelpContents.PerformClick()
             Assert.Equal("WheelMaker_Help.htm", viewer.Opened())
             Assert.True(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "WheelMaker_Help.htm")))
+            form.mnuHelpAbout.PerformClick()
+            Assert.Equal(2, dialogs.Texts.Count)
+            Assert.Equal("version 4.1.0 DEMO" & vbNewLine & "© 2003 TalbeNor", frmAbout.DefInstance.lblVersion.Text)
             form.Hide()
         End Using
     End Sub

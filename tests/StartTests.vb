@@ -17,4 +17,18 @@ Public Class StartTests
             Assert.Single(dialogs.Texts)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub WindowPositionIsKeptBetweenRuns()
+        ClearSettings()
+        Using dialogs As New Dialogs()
+            Dim form = Start()
+            form.Location = New Drawing.Point(123, 87)
+            Common.PositionSave(form, AppName, KeySection)
+            form.Hide()
+            form = Start()
+            Assert.Equal(New Drawing.Point(123, 87), form.Location)
+            form.Hide()
+        End Using
+    End Sub
 End Class
