@@ -49,6 +49,9 @@ Friend Class frmAbout
     ''' title-bar close button.
     ''' </summary>
     Private Sub AnyClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Click, lblAppTitle.Click, lblVersion.Click, lblComments.Click, lblAppIcon.Click
+        ' Mono's ShowDialog also disables the dialog itself when it was shown before, as the
+        ' splash is, and a disabled form ignores Close.
+        Me.Enabled = True
         Me.Close()
     End Sub
 

@@ -10,6 +10,7 @@ Friend Class Dialogs
     Friend ReadOnly Texts As New List(Of String)
     Private ReadOnly _answers As New Queue(Of Object)
     Private _last, _seen As Form
+    Private _answered As Date
     Private WithEvents _timer As New Timer With {.Interval = 50}
 
     Friend Sub New(ParamArray answers() As Object)
@@ -20,6 +21,12 @@ Friend Class Dialogs
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs) Handles _timer.Tick
+        ' A dialog that its answer left open is noted and cancelled, so that the test goes on.
+        If _last IsNot Nothing AndAlso _last.Visible AndAlso (Date.Now - _answered).TotalSeconds > 5 Then
+            Texts.Add("Left open: " & _last.Name)
+            _last.DialogResult = DialogResult.Cancel
+            Return
+        End If
         Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot _last)
         ' A dialog is answered on the tick after it is first seen, once it has settled.
         If dialog Is Nothing OrElse dialog IsNot _seen Then
@@ -27,12 +34,15 @@ Friend Class Dialogs
             Return
         End If
         _last = dialog
+        _answered = Date.Now
         AddHandler dialog.VisibleChanged, AddressOf Closed
         Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim label = dialog.Controls.OfType(Of Label)().FirstOrDefault()
         Texts.Add(If(message IsNot Nothing, CStr(message.GetValue(dialog)), If(label IsNot Nothing, label.Text, dialog.Text)))
         Dim reply As Object = If(_answers.Count > 0, _answers.Dequeue(), DialogResult.Cancel)
-        If TypeOf reply Is String Then
+        If TypeOf reply Is Action(Of Form) Then
+            dialog.BeginInvoke(reply, dialog)
+        ElseIf TypeOf reply Is String Then
             ' An input box's text box, or a file dialog's file name box, then its accepting button.
             Dim box = Descendants(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
             box.Text = CStr(reply)
