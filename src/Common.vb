@@ -21,6 +21,7 @@ Module Common
             Dim lHandle As Integer
             Dim sNull As String
             lHandle = _GetDesktopWindow()
+            ' Empty, not vbNullString: Mono copies these ByRef strings back and fails on Nothing.
             sNull = ""
             _ShellExecute(lHandle, sNull, url, sNull, sNull, 1)
         Catch ex As Exception

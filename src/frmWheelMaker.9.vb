@@ -62,7 +62,7 @@ Partial Friend Class frmWheelMaker
                         ' Printing starts only after the user confirms the print dialog. Preview
                         ' opens without asking.
                         If PrintDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                            PrintDocument.PrintController = New Drawing.Printing.StandardPrintController ' Mono keeps a preview's
+                            PrintDocument.PrintController = New Drawing.Printing.StandardPrintController ' Mono's preview leaves its own on the document
                             PrintDocument.Print()
                         End If
                     Case mnuFilePrintPreview.Text
@@ -293,7 +293,7 @@ Partial Friend Class frmWheelMaker
                     SaveFile()
                 Case ButtonPrint.ToolTipText
                     If PrintDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                        PrintDocument.PrintController = New Drawing.Printing.StandardPrintController ' Mono keeps a preview's
+                        PrintDocument.PrintController = New Drawing.Printing.StandardPrintController ' Mono's preview leaves its own on the document
                         PrintDocument.Print()
                     End If
                 Case ButtonPrintPreview.ToolTipText
