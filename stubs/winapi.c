@@ -9,7 +9,6 @@
 #include <unistd.h>
 #include <spawn.h>
 #include <sys/wait.h>
-#include <sys/sysinfo.h>
 #include <mono/metadata/appdomain.h>
 #include <mono/metadata/assembly.h>
 #include <mono/metadata/class.h>
@@ -143,6 +142,12 @@ static MonoObject *call(MonoObject *obj, const char *name, void **args, int narg
     return NULL;
 }
 
+static int can_undo(MonoObject *box)
+{
+    MonoObject *result = call(box, "get_CanUndo", NULL, 0);
+    return result && *(MonoBoolean *)mono_object_unbox(result);
+}
+
 /* The handle belongs to a Windows Forms text box of this process: the message becomes the
  * matching call on it, as Windows' edit control would carry it out. */
 int SendMessageA(int hwnd, int wMsg, int wParam, int *lParam)
@@ -150,7 +155,7 @@ int SendMessageA(int hwnd, int wMsg, int wParam, int *lParam)
     MonoImage *image = mono_image_loaded("System.Windows.Forms");
     MonoClass *control;
     MonoMethod *fromHandle;
-    MonoObject *box, *result;
+    MonoObject *box;
     intptr_t handle = hwnd;
     void *args[1];
 
@@ -163,12 +168,10 @@ int SendMessageA(int hwnd, int wMsg, int wParam, int *lParam)
     if (!box) return 0;
     switch (wMsg) {
     case EM_CANUNDO:
-        result = call(box, "get_CanUndo", NULL, 0);
-        return result && *(MonoBoolean *)mono_object_unbox(result);
+        return can_undo(box);
     case EM_UNDO:
     case WM_UNDO:
-        result = call(box, "get_CanUndo", NULL, 0);
-        if (!result || !*(MonoBoolean *)mono_object_unbox(result)) return 0;
+        if (!can_undo(box)) return 0;
         call(box, "Undo", NULL, 0);
         return 1;
     case WM_CUT:   call(box, "Cut", NULL, 0);   return 0;
