@@ -37,14 +37,14 @@ Friend Class SystemInformation
 
     ''' <summary>
     ''' The field order and sizes mirror the native structure that GetSystemInfo fills through
-    ''' ByRef, so no field may be moved or removed.
+    ''' ByRef, so no field may be moved or removed. The address and mask fields are pointer-sized.
     ''' </summary>
     Private Structure _SYSTEM_INFO
         Dim dwOemId As _OemId
         Dim dwPageSize As Integer
-        Dim lpMinimumApplicationAddress As Integer
-        Dim lpMaximumApplicationAddress As Integer
-        Dim dwActiveProcessorMask As Integer
+        Dim lpMinimumApplicationAddress As IntPtr
+        Dim lpMaximumApplicationAddress As IntPtr
+        Dim dwActiveProcessorMask As IntPtr
         Dim dwNumberOfProcessors As Integer
         Dim dwProcessorType As Integer
         Dim dwAllocationGranularity As Integer
@@ -55,12 +55,12 @@ Friend Class SystemInformation
     Private Structure _MEMORYSTATUS
         Dim dwLength As Integer
         Dim dwMemoryLoad As Integer
-        Dim dwTotalPhys As Integer
-        Dim dwAvailPhys As Integer
-        Dim dwTotalPageFile As Integer
-        Dim dwAvailPageFile As Integer
-        Dim dwTotalVirtual As Integer
-        Dim dwAvailVirtual As Integer
+        Dim dwTotalPhys As IntPtr
+        Dim dwAvailPhys As IntPtr
+        Dim dwTotalPageFile As IntPtr
+        Dim dwAvailPageFile As IntPtr
+        Dim dwTotalVirtual As IntPtr
+        Dim dwAvailVirtual As IntPtr
     End Structure
 
     ''' <summary>
@@ -146,7 +146,7 @@ Friend Class SystemInformation
         Dim B2 As New _MEMORYSTATUSEX
         Try
             ' On Win32NT the Ex call with 64-bit counters is used; every other platform uses the
-            ' older call with 32-bit counters.
+            ' older call with pointer-sized counters.
             Select Case System.Environment.OSVersion.Platform
                 Case System.PlatformID.Win32NT
                     ' NT System
@@ -166,13 +166,13 @@ Friend Class SystemInformation
                 Case Else
                     ' non NT system
                     ' Windows 95,98,ME
-                    B1.dwLength = Len(B1)
+                    B1.dwLength = Runtime.InteropServices.Marshal.SizeOf(B1)
                     _GlobalMemoryStatus(B1)
                     M1.Load = B1.dwMemoryLoad
-                    M1.AvailPhysical = CType((B1.dwAvailPhys \ 1048576), Long)
-                    M1.TotalPhysical = CType((B1.dwTotalPhys \ 1048576), Long)
-                    M1.AvailVirtual = CType((B1.dwAvailVirtual \ 1048576), Long)
-                    M1.TotalVirtual = CType((B1.dwTotalVirtual \ 1048576), Long)
+                    M1.AvailPhysical = CType((B1.dwAvailPhys.ToInt64 \ 1048576), Long)
+                    M1.TotalPhysical = CType((B1.dwTotalPhys.ToInt64 \ 1048576), Long)
+                    M1.AvailVirtual = CType((B1.dwAvailVirtual.ToInt64 \ 1048576), Long)
+                    M1.TotalVirtual = CType((B1.dwTotalVirtual.ToInt64 \ 1048576), Long)
             End Select
         Catch ex As System.Exception
             ' Errors are handed to ErrorEx.Handler and M1 is still returned, so any field not yet

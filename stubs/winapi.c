@@ -17,17 +17,19 @@
 
 extern char **environ;
 
-/* ---- kernel32: the structures as the Declare lines lay them out ---- */
+/* ---- kernel32: the structures as Windows lays them out, with pointer-sized fields ---- */
 typedef struct {
     int16_t wProcessorArchitecture, wReserved;
-    int32_t dwPageSize, lpMinimumApplicationAddress, lpMaximumApplicationAddress;
-    int32_t dwActiveProcessorMask, dwNumberOfProcessors, dwProcessorType, dwAllocationGranularity;
+    int32_t dwPageSize;
+    void *lpMinimumApplicationAddress, *lpMaximumApplicationAddress;
+    uintptr_t dwActiveProcessorMask;
+    int32_t dwNumberOfProcessors, dwProcessorType, dwAllocationGranularity;
     int16_t wProcessorLevel, wProcessorRevision;
 } SYSTEM_INFO;
 
 typedef struct {
-    int32_t dwLength, dwMemoryLoad, dwTotalPhys, dwAvailPhys;
-    int32_t dwTotalPageFile, dwAvailPageFile, dwTotalVirtual, dwAvailVirtual;
+    int32_t dwLength, dwMemoryLoad;
+    size_t dwTotalPhys, dwAvailPhys, dwTotalPageFile, dwAvailPageFile, dwTotalVirtual, dwAvailVirtual;
 } MEMORYSTATUS;
 
 typedef struct {
@@ -62,10 +64,11 @@ void GetSystemInfo(SYSTEM_INFO *si)
     si->wProcessorArchitecture = 5;             /* PROCESSOR_ARCHITECTURE_ARM */
 #endif
     si->dwPageSize = (int32_t)sysconf(_SC_PAGESIZE);
-    si->lpMinimumApplicationAddress = 0x10000;
-    si->lpMaximumApplicationAddress = 0x7FFEFFFF;
+    si->lpMinimumApplicationAddress = (void *)0x10000;
+    si->lpMaximumApplicationAddress = (void *)(UINTPTR_MAX >> 17);   /* 0x7FFEFFFF or 0x7FFFFFFEFFFF */
     si->dwNumberOfProcessors = (int32_t)sysconf(_SC_NPROCESSORS_ONLN);
-    si->dwActiveProcessorMask = si->dwNumberOfProcessors >= 31 ? 0x7FFFFFFF : (1 << si->dwNumberOfProcessors) - 1;
+    si->dwActiveProcessorMask = si->dwNumberOfProcessors >= (int)(8 * sizeof(uintptr_t))
+        ? UINTPTR_MAX : ((uintptr_t)1 << si->dwNumberOfProcessors) - 1;
     si->dwAllocationGranularity = 0x10000;
     si->wProcessorLevel = (int16_t)cpuinfo("cpu family");
     si->wProcessorRevision = (int16_t)((cpuinfo("model") << 8) | (cpuinfo("stepping") & 0xFF));
@@ -106,8 +109,8 @@ int GlobalMemoryStatusEx(MEMORYSTATUSEX *ms)
     return 1;
 }
 
-/* Windows caps the 32-bit figures at 2 GB for a program that is not large-address aware. */
-static int32_t cap(long long bytes) { return bytes > 0x7FFFFFFF ? 0x7FFFFFFF : (int32_t)bytes; }
+/* Windows caps the figures at 2 GB for a 32-bit program that is not large-address aware. */
+static size_t cap(long long bytes) { return bytes > (long long)(SIZE_MAX >> 1) ? SIZE_MAX >> 1 : (size_t)bytes; }
 
 void GlobalMemoryStatus(MEMORYSTATUS *ms)
 {
@@ -118,8 +121,8 @@ void GlobalMemoryStatus(MEMORYSTATUS *ms)
     ms->dwAvailPhys = cap(ex.ullAvailPhys);
     ms->dwTotalPageFile = cap(ex.ullTotalPageFile);
     ms->dwAvailPageFile = cap(ex.ullAvailPageFile);
-    ms->dwTotalVirtual = 0x7FFE0000;
-    ms->dwAvailVirtual = cap(0x7FFE0000LL - (ex.ullTotalVirtual - ex.ullAvailVirtual));
+    ms->dwTotalVirtual = sizeof(size_t) > 4 ? ex.ullTotalVirtual : 0x7FFE0000;
+    ms->dwAvailVirtual = ms->dwTotalVirtual - (ex.ullTotalVirtual - ex.ullAvailVirtual);
 }
 
 /* ---- user32 ---- */

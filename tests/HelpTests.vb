@@ -46,8 +46,11 @@ Public Class HelpTests
             Run(form, "OpenFile", "/nonexistent/wheel.bwm")
             Assert.Contains("Do you wish to continue?", dialogs.Texts(1))
             Dim text = IO.File.ReadAllText(log)
-            Assert.Matches("Physical Memory Total : [1-9][0-9]*MB", text)
-            Assert.Matches("Computer System : \S", text)
+            ' The figures of this machine, as kernel32's stand-in reports them in Windows' layout.
+            Dim memoryTotal = CLng(IO.File.ReadAllLines("/proc/meminfo")(0).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(1)) \ 1024
+            Dim family = IO.File.ReadAllLines("/proc/cpuinfo").First(Function(line) line.StartsWith("cpu family")).Split(":"c)(1).Trim()
+            Assert.Contains("Physical Memory Total : " & memoryTotal & "MB", text)
+            Assert.Contains("Computer System : x86 Family " & family & " Model ", text)
             Assert.Contains("Error Message : Could not find", text)
             Assert.Contains("Response : Yes", text)
             Dim report = opener.Opened()
