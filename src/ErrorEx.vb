@@ -73,8 +73,8 @@ Friend Module ErrorEx
 			' The builder is emptied so it can be reused to build the report address.
 			sb.Remove(0, sb.Length)
 
-			'//Option to generate a URL to the online Error Database search.
-			If MessageBox.Show("Report this error online at talbenor.example or check to see if this problem has already been fixed?", _
+			'//Option to generate a URL to the online Error Database search, not offered in QuietMode.
+			If QuietMode = False AndAlso MessageBox.Show("Report this error online at talbenor.example or check to see if this problem has already been fixed?", _
 			  AppName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
 
 				Dim strEMail As String
@@ -86,7 +86,7 @@ Friend Module ErrorEx
 				SaveSetting(AppName, KeySection, "Email", strEMail)
 
 				sb.Append("www.talbenor.example/apps/errorex.asp?app=")
-				sb.Append(AppName & " " & Version)
+				sb.Append(Common.URLEncode(AppName & " " & Version))
 				' Free-text fields are URL-encoded. Numeric fields are appended as they are.
 				sb.Append("&os=" & Common.URLEncode(stc.OS))
 				sb.Append("&cs=" & Common.URLEncode(stc.CPU))

@@ -54,7 +54,7 @@ Public Class HelpTests
             Assert.Contains("Error Message : Could not find", text)
             Assert.Contains("Response : Yes", text)
             Dim report = opener.Opened()
-            Assert.StartsWith("http://www.talbenor.example/apps/errorex.asp?app=Wheel Maker version 4.1.0 DEMO&os=", report)
+            Assert.StartsWith("http://www.talbenor.example/apps/errorex.asp?app=Wheel+Maker+version+4%2E1%2E0+DEMO&os=", report)
             Assert.EndsWith("&ea=me%40example%2Eorg", report)
             Assert.Equal("File not found: /nonexistent/wheel.bwm", dialogs.Texts(4))
             form.Hide()
