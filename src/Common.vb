@@ -308,7 +308,8 @@ Module Common
             End If
 
         Catch ex As Exception
-            ErrorEx.Handler(ex, Err.Number, Err.Description, Err.Source)
+            ' A failed save is handed on to the caller, which reports it and keeps the data unsaved.
+            Throw
         Finally
             If fileNo > 0 Then FileClose(fileNo)
         End Try

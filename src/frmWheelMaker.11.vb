@@ -62,11 +62,12 @@ Partial Friend Class frmWheelMaker
 
             Common.FileSaveEx(strFileName, xmlDOM.InnerXml)
 
-            ' The title changes only if FileSaveEx returned without throwing. A failed save jumps
-            ' to Catch and leaves the old title.
+            ' The title changes only if FileSaveEx returned without throwing. A failed save leaves
+            ' the old title and is handed on, so the caller reports it and does not mark the data
+            ' as saved.
             Me.Text = _AppName & " - [" & FileTitle() & "]"
         Catch ex As Exception
-            ErrorEx.Handler(ex, Err.Number, Err.Description, Err.Source)
+            Throw
         Finally
             ' The WheelMaker node is built on the shared xmlDOM only for this save. Removing it
             ' here, even after a failure, keeps the next save from adding a second root beside it.

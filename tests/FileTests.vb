@@ -75,6 +75,21 @@ Public Class FileCheckTests
     End Sub
 
     <Fact>
+    Public Sub AFailedSaveIsReportedAndTheChangesStayUnsaved()
+        ClearSettings()
+        Using dialogs As New Dialogs(DialogResult.OK, "/nonexistent/failed.bwm", DialogResult.Yes, DialogResult.No, DialogResult.No)
+            Dim form = Start()
+            form.txtHubDescription.Text = "Unsaved hub"
+            form.mnuFileSaveAs.PerformClick()
+            Assert.Contains("Do you wish to continue?", dialogs.Texts(2))
+            Assert.Equal("", GetSetting(AppName, KeySection, "LastFileName", ""))
+            form.mnuFileNew.PerformClick()
+            Assert.Equal("Save current file?", dialogs.Texts.Last())
+            form.Hide()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FilesThatAreNotWheelMakerDataAreRefused()
         ClearSettings()
         Dim other = IO.Path.Combine(IO.Path.GetTempPath(), "other.bwm")
