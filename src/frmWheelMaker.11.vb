@@ -220,14 +220,15 @@ Partial Friend Class frmWheelMaker
                 ' Only the open filter offers old .wmd files. Saving always writes the .bwm format
                 ' through WriteData.
                 OpenFileDialog.Filter = _AppName & " data (*.bwm)|*.bwm|Old " & _AppName & " data (*.wmd)|*.wmd|All (*.*)|*.*"
-                OpenFileDialog.ShowDialog(Me)
+                ' A cancelled dialog chooses no file, whatever name it held from before.
+                If OpenFileDialog.ShowDialog(Me) <> DialogResult.OK Then Return ""
                 Return OpenFileDialog.FileName
             Else
                 SaveFileDialog.DefaultExt = "bwm"
                 SaveFileDialog.Filter = _AppName & " data (*.bwm)|*.bwm|All (*.*)|*.*"
                 ' The save dialog starts at the current file, so Save As suggests the same name.
                 SaveFileDialog.FileName = _strCurrentFilename
-                SaveFileDialog.ShowDialog(Me)
+                If SaveFileDialog.ShowDialog(Me) <> DialogResult.OK Then Return ""
                 Return SaveFileDialog.FileName
             End If
         Catch ex As Exception

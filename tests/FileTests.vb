@@ -75,6 +75,26 @@ Public Class FileCheckTests
     End Sub
 
     <Fact>
+    Public Sub CancelledFileDialogsOpenAndOverwriteNothing()
+        ClearSettings()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "cancelled.bwm")
+        IO.File.Delete(file)
+        Using dialogs As New Dialogs(DialogResult.OK, file, file, DialogResult.No, DialogResult.Cancel, DialogResult.Cancel)
+            Dim form = Start()
+            form.txtHubDescription.Text = "Saved hub"
+            form.mnuFileSaveAs.PerformClick()
+            form.mnuFileOpen.PerformClick()
+            form.txtHubDescription.Text = "Edited hub"
+            form.mnuFileOpen.PerformClick()
+            Assert.Equal("Edited hub", form.txtHubDescription.Text)
+            form.mnuFileSaveAs.PerformClick()
+            Assert.Equal(6, dialogs.Texts.Count)
+            Assert.Contains("<Description>Saved hub</Description>", IO.File.ReadAllText(file))
+            form.Hide()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AFailedSaveIsReportedAndTheChangesStayUnsaved()
         ClearSettings()
         Using dialogs As New Dialogs(DialogResult.OK, "/nonexistent/failed.bwm", DialogResult.Yes, DialogResult.No, DialogResult.No)
