@@ -353,7 +353,7 @@ Module Common
         Try
             For idx = 1 To Len(Message)
                 sum += (Asc(Mid$(Message, idx, 1)) * idx)
-                Do While sum > 65536
+                Do While sum >= 65536
                     sum -= 65536
                 Loop
             Next

@@ -104,10 +104,9 @@ Partial Friend Class frmWheelMaker
                 pointLocation.Y = intTopMargin + 80 + 21
                 rectLocation.Location = pointLocation
                 rectSize.Width = intRightMargin - intLeftMargin
-                ' Example: with a top margin of 100 the height is 95, so the box runs from top+101
-                ' to top+196 and ends just above the spokes heading at top+205. Other top margins
-                ' change this height.
-                rectSize.Height = 205 - intTopMargin - 10
+                ' The box runs from top+101 to top+195 and ends just above the spokes heading at
+                ' top+205, whatever the top margin.
+                rectSize.Height = 205 - (80 + 21) - 10
                 rectLocation.Size = rectSize
                 .DrawString(txtCalcsDescription.Text, fontNonBold, brushBlack, rectLocation)
 

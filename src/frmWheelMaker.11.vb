@@ -81,6 +81,7 @@ Partial Friend Class frmWheelMaker
         Common.MousePointerBusy(True)
         Try
             _strCurrentFilename = ""
+            _strCreatedOn = ""
             ' Recalculation is held off while the fields are cleared. Finally turns it back on and
             ' runs a single Calculate, even if the reset threw.
             _blnAllowCalcs = False
@@ -145,10 +146,9 @@ Partial Friend Class frmWheelMaker
             If Len(sTempFilename) > 0 Then
                 _strCurrentFilename = sTempFilename
 
-                ' Only the last three characters are compared, and the match is case-sensitive, so
-                ' only a lower-case "wmd" ending goes to the old-format reader. Any other name is
-                ' read as the current format.
-                If Mid(_strCurrentFilename, Len(_strCurrentFilename) - 2, 3) = "wmd" Then
+                ' Only the last three characters are compared, in any case, so a "wmd" ending goes
+                ' to the old-format reader. Any other name is read as the current format.
+                If LCase(Mid(_strCurrentFilename, Len(_strCurrentFilename) - 2, 3)) = "wmd" Then
                     ReadData(WheelMakerOldFiles.ReadOldFile(_strCurrentFilename))
                 Else
                     ReadFile(_strCurrentFilename)
