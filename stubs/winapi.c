@@ -65,7 +65,7 @@ void GetSystemInfo(SYSTEM_INFO *si)
 #endif
     si->dwPageSize = (int32_t)sysconf(_SC_PAGESIZE);
     si->lpMinimumApplicationAddress = (void *)0x10000;
-    si->lpMaximumApplicationAddress = (void *)(UINTPTR_MAX >> 17);   /* 0x7FFEFFFF or 0x7FFFFFFEFFFF */
+    si->lpMaximumApplicationAddress = (void *)(uintptr_t)(sizeof(void *) > 4 ? 0x7FFFFFFEFFFFULL : 0x7FFEFFFFULL);
     si->dwNumberOfProcessors = (int32_t)sysconf(_SC_NPROCESSORS_ONLN);
     si->dwActiveProcessorMask = si->dwNumberOfProcessors >= (int)(8 * sizeof(uintptr_t))
         ? UINTPTR_MAX : ((uintptr_t)1 << si->dwNumberOfProcessors) - 1;
