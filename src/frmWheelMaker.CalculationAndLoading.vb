@@ -225,7 +225,7 @@ Partial Friend Class frmWheelMaker
         Try
             ' Each loader reopens wmdata.xml and then removes the root data node from xmlDOM, so
             ' no catalogue data stays in the document between calls.
-            If loadURL(LibPath() & "\wmdata.xml") = True Then
+            If loadURL(LibPath() & "\" & _DATAFILE) = True Then
                 Dim node_XMLStaticData As Xml.XmlNode
                 Dim node_XMLRims As Xml.XmlNode
 
@@ -256,7 +256,7 @@ Partial Friend Class frmWheelMaker
         MousePointerBusy(True)
 
         Try
-            If loadURL(LibPath() & "\wmdata.xml") = True Then
+            If loadURL(LibPath() & "\" & _DATAFILE) = True Then
                 Dim node_XMLStaticData As Xml.XmlNode
                 Dim node_XMLRims As Xml.XmlNode
                 Dim node_XMLRimType As Xml.XmlNode
@@ -289,7 +289,7 @@ Partial Friend Class frmWheelMaker
         Dim node_XMLRimID As Xml.XmlNode
 
         Try
-            If loadURL(LibPath() & "\wmdata.xml") = True Then
+            If loadURL(LibPath() & "\" & _DATAFILE) = True Then
                 Dim node_XMLStaticData As Xml.XmlNode
                 Dim node_XMLRims As Xml.XmlNode
                 Dim node_XMLRimType As Xml.XmlNode
@@ -329,7 +329,7 @@ Partial Friend Class frmWheelMaker
         MousePointerBusy(True)
 
         Try
-            If loadURL(LibPath() & "\wmdata.xml") = True Then
+            If loadURL(LibPath() & "\" & _DATAFILE) = True Then
                 Dim node_XMLStaticData As Xml.XmlNode
                 Dim node_XMLHubs As Xml.XmlNode
 
@@ -357,7 +357,7 @@ Partial Friend Class frmWheelMaker
         MousePointerBusy(True)
 
         Try
-            If loadURL(LibPath() & "\wmdata.xml") = True Then
+            If loadURL(LibPath() & "\" & _DATAFILE) = True Then
                 Dim node_XMLStaticData As Xml.XmlNode
                 Dim node_XMLHubs As Xml.XmlNode
                 Dim node_XMLHubType As Xml.XmlNode
@@ -386,7 +386,7 @@ Partial Friend Class frmWheelMaker
         Dim node_XMLHubID As Xml.XmlNode
 
         Try
-            If loadURL(LibPath() & "\wmdata.xml") = True Then
+            If loadURL(LibPath() & "\" & _DATAFILE) = True Then
                 Dim node_XMLStaticData As Xml.XmlNode
                 Dim node_XMLHubs As Xml.XmlNode
                 Dim node_XMLHubType As Xml.XmlNode

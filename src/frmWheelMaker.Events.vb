@@ -157,7 +157,7 @@ Partial Friend Class frmWheelMaker
                         xmlNode = XMLHelper.GetNode(XMLHelper.xmlDOM, "WheelMaker")
                         lblConnectImage.Text = XMLHelper.ReadNodeValue(xmlNode, "Response") & vbCrLf
                         XMLHelper.RemoveNodeByName(XMLHelper.xmlDOM, "WheelMaker")
-                        If XMLHelper.loadURL(LibPath() & "\wmdata.xml") Then
+                        If XMLHelper.loadURL(LibPath() & "\" & _DATAFILE) Then
                             xmlNode = XMLHelper.GetNode(XMLHelper.xmlDOM, _ROOTDATANODE)
                             xmlListNode = XMLHelper.GetNode(xmlNode, "Hubs")
                             If Not XMLHelper.NodeExists(xmlListNode, "T" & CStr(_UserDefined)) Then
@@ -178,7 +178,7 @@ Partial Friend Class frmWheelMaker
                             XMLHelper.NewNode(xmlListNode, "LeftLocknutToFlange", txtHubBLeftValue.Text)
                             XMLHelper.NewNode(xmlListNode, "RightLocknutToFlange", txtHubBRightValue.Text)
                             XMLHelper.NewNode(xmlListNode, "OverLocknuts", txtHubCValue.Text)
-                            XMLHelper.xmlDOM.Save(LibPath() & "\wmdata.xml")
+                            XMLHelper.xmlDOM.Save(LibPath() & "\" & _DATAFILE)
                             DatabaseRefresh()
                         End If
                     Else
@@ -194,7 +194,7 @@ Partial Friend Class frmWheelMaker
                         xmlNode = XMLHelper.GetNode(XMLHelper.xmlDOM, "WheelMaker")
                         lblConnectImage.Text = XMLHelper.ReadNodeValue(xmlNode, "Response") & vbCrLf
                         XMLHelper.RemoveNodeByName(XMLHelper.xmlDOM, "WheelMaker")
-                        If XMLHelper.loadURL(LibPath() & "\wmdata.xml") Then
+                        If XMLHelper.loadURL(LibPath() & "\" & _DATAFILE) Then
                             xmlNode = XMLHelper.GetNode(XMLHelper.xmlDOM, _ROOTDATANODE)
                             xmlListNode = XMLHelper.GetNode(xmlNode, "Rims")
                             If Not XMLHelper.NodeExists(xmlListNode, "T" & CStr(_UserDefined)) Then
@@ -210,7 +210,7 @@ Partial Friend Class frmWheelMaker
                             Call XMLHelper.NewAttribute(xmlListNode, "Name", txtRimDescription.Text)
                             XMLHelper.NewNode(xmlListNode, "Diameter", lblRimDiameterValue.Text)
                             XMLHelper.NewNode(xmlListNode, "AsymmetricalOffset", lblRimAsymmetricalOffset.Tag)
-                            XMLHelper.xmlDOM.Save(LibPath() & "\wmdata.xml")
+                            XMLHelper.xmlDOM.Save(LibPath() & "\" & _DATAFILE)
                             DatabaseRefresh()
                         End If
                     Else
@@ -218,7 +218,7 @@ Partial Friend Class frmWheelMaker
                     End If
                 Case "Download"
                     If XMLHelper.loadURL("http://www.wheelparts.example/apps/wheeldb/wmdata_xml.asp?E=" & URLEncode(txtConnectEmail.Text)) Then
-                        XMLHelper.xmlDOM.Save(LibPath() & "\wmdata.xml")
+                        XMLHelper.xmlDOM.Save(LibPath() & "\" & _DATAFILE)
                         DatabaseRefresh()
                         lblConnectImage.Text = "Download completed" & vbCrLf & vbCrLf
                     Else

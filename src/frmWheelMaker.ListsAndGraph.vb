@@ -12,7 +12,7 @@ Partial Friend Class frmWheelMaker
     Private Sub LoadSpokes()
         Common.MousePointerBusy(True)
         Try
-            If XMLHelper.loadURL(Common.LibPath & "\wmdata.xml") = True Then
+            If XMLHelper.loadURL(Common.LibPath & "\" & _DATAFILE) = True Then
                 Dim x As XmlNode
                 Dim x1 As XmlNode
                 x1 = XMLHelper.GetNode(XMLHelper.xmlDOM, _ROOTDATANODE)

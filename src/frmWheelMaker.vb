@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports System.IO
 Imports System.Xml
-Imports WheelMaker.Utils
 Imports System.Drawing.Printing
 Imports System.Security.Cryptography
 
@@ -285,8 +284,7 @@ Partial Friend Class frmWheelMaker
     Private Const _PLATFORM As String = "Windows.NET"
 
     ''' <summary>
-    ''' A bare file name with no folder. If it is passed to file APIs as it stands, it resolves
-    ''' against the current working directory at that moment, not the program folder.
+    ''' A bare file name with no folder. It is always joined to LibPath, the program folder.
     ''' </summary>
     Private Const _DATAFILE As String = "wmdata.xml"                'Xml file
     Private Const _ROOTDATANODE As String = "WheelMakerData"
