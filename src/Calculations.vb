@@ -8,7 +8,7 @@ Option Strict On
 Friend Class Calculations
     Friend SpokeHoleDiameter As Double
     Friend AsymmetricalOffset As Double
-    Friend ModulasOfElasticity As Double
+    Friend ModulusOfElasticity As Double
     Friend Error_Code As Long
     Private Const _PI = 3.14159265358979
     Friend Function SpokeStretch(ByVal SpokeTension As Double, ByVal TorsionalElasticity As Double) As Double
@@ -62,7 +62,7 @@ Friend Class Calculations
                     ' Axial stiffness A·E/L. For example, a 2 mm spoke has area π·1² ≈ 3.14
                     ' mm². SpokeStretch divides tension by this value, so E must use units
                     ' that match the tension.
-                    TorsionalElasticity = _PI * (SpokeDiameter / 2) ^ 2 * ModulasOfElasticity / SpokeLength
+                    TorsionalElasticity = _PI * (SpokeDiameter / 2) ^ 2 * ModulusOfElasticity / SpokeLength
                 End If
             End If
         Catch ex As Exception

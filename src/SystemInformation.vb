@@ -141,9 +141,9 @@ Friend Class SystemInformation
     ''' megabytes.
     ''' </summary>
     Private Function Memory() As MEMORY_INFO
-        Dim M1 As New MEMORY_INFO ' we get win32 call for Memory info
-        Dim B1 As New _MEMORYSTATUS
-        Dim B2 As New _MEMORYSTATUSEX
+        Dim memoryInfo As New MEMORY_INFO ' we get win32 call for Memory info
+        Dim memoryStatus As New _MEMORYSTATUS
+        Dim memoryStatusEx As New _MEMORYSTATUSEX
         Try
             ' On Win32NT the Ex call with 64-bit counters is used; every other platform uses the
             ' older call with pointer-sized counters.
@@ -151,38 +151,38 @@ Friend Class SystemInformation
                 Case System.PlatformID.Win32NT
                     ' NT System
                     ' Window 2000 or Windows NT 4.0
-                    B2.dwLength = Len(B2)
+                    memoryStatusEx.dwLength = Len(memoryStatusEx)
                     ' dwLength must be set to the structure size before the call, or
                     ' GlobalMemoryStatusEx rejects the buffer and every field stays zero.
-                    _GlobalMemoryStatusEx(B2)
-                    M1.Load = B2.dwMemoryLoad
+                    _GlobalMemoryStatusEx(memoryStatusEx)
+                    memoryInfo.Load = memoryStatusEx.dwMemoryLoad
                     ' Integer division by 1048576 (2^20) turns bytes into whole megabytes and
                     ' drops the remainder, e.g. 8589934592 bytes gives 8192 and 1572863 bytes
                     ' gives 1.
-                    M1.AvailPhysical = CType((B2.ullAvailPhys \ 1048576), Long)
-                    M1.TotalPhysical = CType((B2.ullTotalPhys \ 1048576), Long)
-                    M1.AvailVirtual = CType((B2.ullAvailVirtual \ 1048576), Long)
-                    M1.TotalVirtual = CType((B2.ullTotalVirtual \ 1048576), Long)
+                    memoryInfo.AvailPhysical = memoryStatusEx.ullAvailPhys \ 1048576
+                    memoryInfo.TotalPhysical = memoryStatusEx.ullTotalPhys \ 1048576
+                    memoryInfo.AvailVirtual = memoryStatusEx.ullAvailVirtual \ 1048576
+                    memoryInfo.TotalVirtual = memoryStatusEx.ullTotalVirtual \ 1048576
                 Case Else
                     ' non NT system
                     ' Windows 95,98,ME
-                    B1.dwLength = Runtime.InteropServices.Marshal.SizeOf(B1)
-                    _GlobalMemoryStatus(B1)
-                    M1.Load = B1.dwMemoryLoad
-                    M1.AvailPhysical = CType((B1.dwAvailPhys.ToInt64 \ 1048576), Long)
-                    M1.TotalPhysical = CType((B1.dwTotalPhys.ToInt64 \ 1048576), Long)
-                    M1.AvailVirtual = CType((B1.dwAvailVirtual.ToInt64 \ 1048576), Long)
-                    M1.TotalVirtual = CType((B1.dwTotalVirtual.ToInt64 \ 1048576), Long)
+                    memoryStatus.dwLength = Runtime.InteropServices.Marshal.SizeOf(memoryStatus)
+                    _GlobalMemoryStatus(memoryStatus)
+                    memoryInfo.Load = memoryStatus.dwMemoryLoad
+                    memoryInfo.AvailPhysical = memoryStatus.dwAvailPhys.ToInt64 \ 1048576
+                    memoryInfo.TotalPhysical = memoryStatus.dwTotalPhys.ToInt64 \ 1048576
+                    memoryInfo.AvailVirtual = memoryStatus.dwAvailVirtual.ToInt64 \ 1048576
+                    memoryInfo.TotalVirtual = memoryStatus.dwTotalVirtual.ToInt64 \ 1048576
             End Select
         Catch ex As System.Exception
-            ' Errors are handed to ErrorEx.Handler and M1 is still returned, so any field not yet
-            ' filled stays 0.
+            ' Errors are handed to ErrorEx.Handler and memoryInfo is still returned, so any field
+            ' not yet filled stays 0.
             ErrorEx.Handler(ex, Err.Number, Err.Description, Err.Source)
         Finally
-            B2 = Nothing
-            B1 = Nothing
+            memoryStatusEx = Nothing
+            memoryStatus = Nothing
         End Try
-        Return M1
+        Return memoryInfo
     End Function
 
     ''' <summary>

@@ -10,7 +10,7 @@ Module WheelMakerOldFiles
 
     Private Structure _Hub
         '   Hub dimensions
-        <VBFixedString(255), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=255)> Public Name_Renamed As String
+        <VBFixedString(255), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=255)> Public Name As String
         Public Front As Boolean
         Public LeftFlangeDiameter As Single
         Public RightFlangeDiameter As Single
@@ -21,14 +21,14 @@ Module WheelMakerOldFiles
 
     Private Structure _Rim
         '   Rim dimensions
-        <VBFixedString(255), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=255)> Public Name_Renamed As String
+        <VBFixedString(255), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=255)> Public Name As String
         Public Circumference As Boolean
         Public Measurement1 As Single
         Public Measurement2 As Single
     End Structure
 
     Private Structure _Spokes
-        <VBFixedString(255), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=255)> Public Name_Renamed As String
+        <VBFixedString(255), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=255)> Public Name As String
         Public SpokeDiameter As Short
         Public SpokeCount As Short
         Public LeftLacingPattern As Short
@@ -91,9 +91,9 @@ Module WheelMakerOldFiles
                     End If
                     ' strip nulls characters & add just enough to populate a valid XML file 
                     If Left(wm98.Description, 1) = Chr(0) Then wm98.Description = ""
-                    If Left(wm98.Spokes.Name_Renamed, 1) = Chr(0) Then wm98.Spokes.Name_Renamed = ""
-                    If Left(wm98.Hub.Name_Renamed, 1) = Chr(0) Then wm98.Hub.Name_Renamed = ""
-                    If Left(wm98.Rim.Name_Renamed, 1) = Chr(0) Then wm98.Rim.Name_Renamed = ""
+                    If Left(wm98.Spokes.Name, 1) = Chr(0) Then wm98.Spokes.Name = ""
+                    If Left(wm98.Hub.Name, 1) = Chr(0) Then wm98.Hub.Name = ""
+                    If Left(wm98.Rim.Name, 1) = Chr(0) Then wm98.Rim.Name = ""
 
                     ' The result is built inside the shared xmlDOM. It must hold no root element
                     ' on entry, because an XmlDocument accepts only one. The element is removed
@@ -105,14 +105,14 @@ Module WheelMakerOldFiles
                     NewNode(wmNode, "LastEdited", CStr(Now))
 
                     wmNode = NewNode(wmNode, "Spokes", "")
-                    NewNode(wmNode, "Description", Trim(wm98.Spokes.Name_Renamed))
+                    NewNode(wmNode, "Description", Trim(wm98.Spokes.Name))
                     ' Old records have no such field, so every converted file gets this fixed
                     ' value.
                     NewNode(wmNode, "ModulasOfElasticity", "21000")
                     ' Count goes through NewSpokeCount on both branches; only the diameter
                     ' differs.
                     If Read98 Then ' read "new" spoke data with floating indexs
-                        NewNode(wmNode, "Diameter", CStr(NewSpokeDaimeterIndex(wm98.Spokes.SpokeDiameter)))
+                        NewNode(wmNode, "Diameter", CStr(NewSpokeDiameter(wm98.Spokes.SpokeDiameter)))
                         NewNode(wmNode, "Count", CStr(NewSpokeCount(wm98.Spokes.SpokeCount)))
                     Else ' read the original data stuct indexs
                         NewNode(wmNode, "Diameter", CStr(wm98.Spokes.SpokeDiameter))
@@ -128,7 +128,7 @@ Module WheelMakerOldFiles
                     ' wmNode.ParentNode steps back to the WheelMaker element, so Hub and Rim
                     ' become siblings of Spokes.
                     wmNode = NewNode(wmNode.ParentNode, "Hub", "")
-                    NewNode(wmNode, "Description", Trim(wm98.Hub.Name_Renamed))
+                    NewNode(wmNode, "Description", Trim(wm98.Hub.Name))
                     ' CInt(True) is -1 in VB, so a front hub gives PositionID 0 and a rear hub
                     ' gives 1.
                     NewNode(wmNode, "PositionID", CStr(1 + CInt(wm98.Hub.Front)))
@@ -140,7 +140,7 @@ Module WheelMakerOldFiles
                     NewNode(wmNode, "OverLocknuts", CStr(wm98.Hub.OverLocknuts))
 
                     wmNode = NewNode(wmNode.ParentNode, "Rim", "")
-                    NewNode(wmNode, "Description", Trim(wm98.Rim.Name_Renamed))
+                    NewNode(wmNode, "Description", Trim(wm98.Rim.Name))
                     ' Abs(CInt(True)) is 1, so a circumference measurement gives
                     ' MeasurementMethodID 1, otherwise 0.
                     NewNode(wmNode, "MeasurementMethodID", CStr(System.Math.Abs(CInt(wm98.Rim.Circumference))))
@@ -169,30 +169,30 @@ Module WheelMakerOldFiles
     End Function
 
     ' translate the old spoke diameter (indexs) to "new" ones
-    Private Function NewSpokeDaimeterIndex(ByVal OldSpokeDiameterIndex As Integer) As Single
+    Private Function NewSpokeDiameter(ByVal OldSpokeDiameterIndex As Integer) As Single
         ' Old index 0 to 8 picks a diameter. Any other index falls back to 2.0, the same as index
         ' 0.
         Select Case OldSpokeDiameterIndex
             Case 0 ' 2.0
-                NewSpokeDaimeterIndex = 2.0
+                NewSpokeDiameter = 2.0
             Case 1 ' 1.98
-                NewSpokeDaimeterIndex = 1.98
+                NewSpokeDiameter = 1.98
             Case 2 ' 1.81
-                NewSpokeDaimeterIndex = 1.81
+                NewSpokeDiameter = 1.81
             Case 3 ' 1.8
-                NewSpokeDaimeterIndex = 1.8
+                NewSpokeDiameter = 1.8
             Case 4 ' 1.78
-                NewSpokeDaimeterIndex = 1.78
+                NewSpokeDiameter = 1.78
             Case 5 ' 1.62
-                NewSpokeDaimeterIndex = 1.62
+                NewSpokeDiameter = 1.62
             Case 6 ' 1.61
-                NewSpokeDaimeterIndex = 1.61
+                NewSpokeDiameter = 1.61
             Case 7 ' 1.6
-                NewSpokeDaimeterIndex = 1.6
+                NewSpokeDiameter = 1.6
             Case 8 ' 1.52
-                NewSpokeDaimeterIndex = 1.52
+                NewSpokeDiameter = 1.52
             Case Else
-                NewSpokeDaimeterIndex = 2.0
+                NewSpokeDiameter = 2.0
         End Select
     End Function
 

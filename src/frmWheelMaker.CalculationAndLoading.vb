@@ -21,7 +21,7 @@ Partial Friend Class frmWheelMaker
             ' This is reset once per run and not between the two sides. A code raised by any
             ' left-side call therefore also zeroes every right-side result below.
             _wm.Error_Code = 0
-            _wm.ModulasOfElasticity = 21000
+            _wm.ModulusOfElasticity = 21000
 
             ' Both values come from the label's Tag, which holds the number, not from its display
             ' text.

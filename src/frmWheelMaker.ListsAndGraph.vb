@@ -13,11 +13,11 @@ Partial Friend Class frmWheelMaker
         Common.MousePointerBusy(True)
         Try
             If XMLHelper.loadURL(Common.LibPath & "\" & _DATAFILE) = True Then
-                Dim x As XmlNode
-                Dim x1 As XmlNode
-                x1 = XMLHelper.GetNode(XMLHelper.xmlDOM, _ROOTDATANODE)
-                x = XMLHelper.GetNode(x1, "Spokes")
-                XMLHelper.loadXMLCombo(XMLHelper.GetNode(x, "SpokeCounts"), cboSpokeCount)
+                Dim node_XMLSpokes As XmlNode
+                Dim node_XMLStaticData As XmlNode
+                node_XMLStaticData = XMLHelper.GetNode(XMLHelper.xmlDOM, _ROOTDATANODE)
+                node_XMLSpokes = XMLHelper.GetNode(node_XMLStaticData, "Spokes")
+                XMLHelper.loadXMLCombo(XMLHelper.GetNode(node_XMLSpokes, "SpokeCounts"), cboSpokeCount)
                 ' Both lacing lists are filled from the same CrossPatterns node, so their
                 ' indexes match. The graph relies on this when it plots the right side using
                 ' the left list's item data.
@@ -201,18 +201,18 @@ Partial Friend Class frmWheelMaker
     Private Sub picGraph_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles picGraph.Paint
 
         Dim cross As Double
-        Dim x As Double
+        Dim rimdiameter As Double
         Dim s As Double
         Dim r As Double
         Dim TEMax As Single
-        Dim TDiv As Single
-        Dim Tgridmajor As Single
+        Dim TEMin As Single
+        Dim TSMax As Single
         Dim leftstiffness As Single
         Dim rightstiffness As Single
         Dim leftelasticity As Single
         Dim rightelasticity As Single
-        Dim ZeroLine() As PointF
-        Dim TGrooveZeroLine() As PointF
+        Dim leftcurve() As PointF
+        Dim rightcurve() As PointF
         Dim TELineEnd(1) As PointF
         Dim TELineEnd2(1) As PointF
         Dim tpen As System.Drawing.Pen
@@ -224,8 +224,8 @@ Partial Friend Class frmWheelMaker
         Dim rtlformat As StringFormat
         Dim i As Integer
         Dim scalelines As Integer
-        Dim gridwidth As Integer
-        Dim gridheight As Integer
+        Dim gridright As Integer
+        Dim gridtop As Integer
         Dim gridleft As Integer
         Dim gridbottom As Integer
         Dim xscalestep As Single
@@ -234,7 +234,7 @@ Partial Friend Class frmWheelMaker
         tpen = New System.Drawing.Pen(Color.Black, 1)
 
         'light grey for grid
-        tgrid = New Pen(Color.Silver, 1 / 1)
+        tgrid = New Pen(Color.Silver, 1)
 
         'the brush color for strings and such
         tbrush = New SolidBrush(Color.Black)
@@ -258,17 +258,17 @@ Partial Friend Class frmWheelMaker
         ' These are the defaults used when either spoke length is not positive, so an empty
         ' graph still shows labelled scales.
         TEMax = 300
-        Tgridmajor = 30
+        TSMax = 30
 
         'min values must be at worst zero
-        TDiv = 0
+        TEMin = 0
 
         ' The busy cursor is restored in Finally even when drawing fails.
         Common.MousePointerBusy(True)
         Try
-            ' x is the rim diameter used for every spoke length on both sides.
+            ' The rim diameter is used for every spoke length on both sides.
             _wm.Error_Code = 0 'clear error flag and get rim diameter
-            x = _wm.RimDiameter(Common.CDblEx(txtRimA.Text), Common.CDblEx(txtRimB.Text), cboRim.SelectedIndex)
+            rimdiameter = _wm.RimDiameter(Common.CDblEx(txtRimA.Text), Common.CDblEx(txtRimB.Text), cboRim.SelectedIndex)
 
             With eventArgs.Graphics
 
@@ -278,12 +278,12 @@ Partial Friend Class frmWheelMaker
                 If Common.CDblEx(lblSpokeLeftLength.Text) > 0.0# And Common.CDblEx(lblSpokeRightLength.Text) > 0.0# Then
                     'determine the axis limits from the torsional stiffness and torsional elasticity
                     'of both sides for 0 to 5 crosses
-                    Tgridmajor = 0
-                    ' Tgridmajor and TEMax start at 0 and TDiv at 10000, so the first computed
+                    TSMax = 0
+                    ' TSMax and TEMax start at 0 and TEMin at 10000, so the first computed
                     ' values replace them. An elasticity that never drops below 10000 leaves
                     ' the lower bound at 10000.
                     TEMax = 0
-                    TDiv = 10000
+                    TEMin = 10000
                     ' The axis bounds come only from whole crosses 0 to 5. The lacing patterns
                     ' plotted further down do not widen these bounds.
                     For i = 0 To 5
@@ -291,7 +291,7 @@ Partial Friend Class frmWheelMaker
                         ' As in Calculate, the left side uses its hub D value less the asymmetrical
                         ' offset and the right side plus it, and the spoke count is taken from
                         ' cboSpokeCount.Tag rather than its text.
-                        s = _wm.SpokeLength(x, Common.CDblEx(lblHubALeftValue.Text), Common.CDblEx(lblHubDLeftValue.Text) - _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
+                        s = _wm.SpokeLength(rimdiameter, Common.CDblEx(lblHubALeftValue.Text), Common.CDblEx(lblHubDLeftValue.Text) - _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity (keep in memory)
                         ' r is kept because the stiffness on the next line depends on the
                         ' elasticity just computed.
@@ -301,7 +301,7 @@ Partial Friend Class frmWheelMaker
                         leftstiffness = CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubALeftValue.Text), i, Common.CIntEx(cboSpokeCount.Tag), r))
 
                         _wm.Error_Code = 0 'clear error flag and get spoke length
-                        s = _wm.SpokeLength(x, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) + _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
+                        s = _wm.SpokeLength(rimdiameter, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) + _wm.AsymmetricalOffset, i, Common.CIntEx(cboSpokeCount.Tag))
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity (keep in memory)
                         r = _wm.TorsionalElasticity(s, Common.CDblEx(cboSpokeDiameter.Tag))
                         rightelasticity = CSng(r)
@@ -309,14 +309,14 @@ Partial Friend Class frmWheelMaker
                         rightstiffness = CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubARightValue.Text), i, Common.CIntEx(cboSpokeCount.Tag), r))
 
                         'determine if values extend the scales
-                        If leftstiffness > Tgridmajor Then
+                        If leftstiffness > TSMax Then
                             ' Adding 0.5 before CInt keeps the axis maximum at or above the
                             ' value even with banker's rounding. For example, 12.3 becomes 13,
                             ' and 12.0 stays 12.
-                            Tgridmajor = CInt(leftstiffness + 0.5F)
+                            TSMax = CInt(leftstiffness + 0.5F)
                         End If
-                        If rightstiffness > Tgridmajor Then
-                            Tgridmajor = CInt(rightstiffness + 0.5F)
+                        If rightstiffness > TSMax Then
+                            TSMax = CInt(rightstiffness + 0.5F)
                         End If
                         If leftelasticity > TEMax Then
                             TEMax = CInt(leftelasticity + 0.5F)
@@ -324,13 +324,13 @@ Partial Friend Class frmWheelMaker
                         If rightelasticity > TEMax Then
                             TEMax = CInt(rightelasticity + 0.5F)
                         End If
-                        If leftelasticity < TDiv Then
+                        If leftelasticity < TEMin Then
                             ' Subtracting 0.5 keeps the lower bound at or below the value. For
                             ' example, 47.8 becomes 47.
-                            TDiv = CInt(leftelasticity - 0.5F)
+                            TEMin = CInt(leftelasticity - 0.5F)
                         End If
-                        If rightelasticity < TDiv Then
-                            TDiv = CInt(rightelasticity - 0.5F)
+                        If rightelasticity < TEMin Then
+                            TEMin = CInt(rightelasticity - 0.5F)
                         End If
                     Next
                 End If
@@ -341,49 +341,47 @@ Partial Friend Class frmWheelMaker
 
                 'calculate the width of the left label
                 gridleft = .MeasureString("Elacticity", tfont).ToSize.Width + 5
-                ' gridheight is the top edge of the plot, 4 pixels down, and not a height.
-                ' Likewise gridwidth is the right edge.
-                gridheight = 4
+                gridtop = 4
 
-                gridwidth = picGraph.Width - 4
+                gridright = picGraph.Width - 4
 
                 'find the height of the bottom labels
                 gridbottom = picGraph.Height - .MeasureString("0", tfont).ToSize.Height - 3
 
                 ' For example, a 300 pixel picture with gridleft 60 gives a right edge of 296
                 ' and a step of (296 - 60) / 5 = 47.2.
-                xscalestep = ((gridwidth - gridleft) / scalelines)
-                yscalestep = ((gridbottom - gridheight) / scalelines)
+                xscalestep = ((gridright - gridleft) / scalelines)
+                yscalestep = ((gridbottom - gridtop) / scalelines)
 
                 .SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
                 'draw the grid
                 For i = 1 To scalelines
-                    .DrawLine(tgrid, gridleft + (xscalestep * i), gridheight, gridleft + (xscalestep * i), gridbottom)
+                    .DrawLine(tgrid, gridleft + (xscalestep * i), gridtop, gridleft + (xscalestep * i), gridbottom)
                     .DrawLine(tpen, gridleft + (xscalestep * i), gridbottom, gridleft + (xscalestep * i), gridbottom + 2)
-                    .DrawLine(tgrid, gridleft, gridbottom - (yscalestep * i), gridwidth, gridbottom - (yscalestep * i))
+                    .DrawLine(tgrid, gridleft, gridbottom - (yscalestep * i), gridright, gridbottom - (yscalestep * i))
                     .DrawLine(tpen, gridleft, gridbottom - (yscalestep * i), gridleft - 2, gridbottom - (yscalestep * i))
                 Next
                 'draw the axis
-                .DrawLine(tpen, gridleft, gridheight, gridleft, gridbottom)
-                .DrawLine(tpen, gridleft, gridbottom, gridwidth, gridbottom)
+                .DrawLine(tpen, gridleft, gridtop, gridleft, gridbottom)
+                .DrawLine(tpen, gridleft, gridbottom, gridright, gridbottom)
 
                 'draw the labels
-                .DrawString("Torsional", tfont, tbrush, 0, (gridbottom - gridheight - 3 * .MeasureString("0", tfont).ToSize.Height) \ 2 + gridheight)
-                .DrawString("Elasticity", tfont, tbrush, 0, (gridbottom - gridheight - .MeasureString("0", tfont).ToSize.Height) \ 2 + gridheight)
-                .DrawString("(kg/mm)", tfont, tbrush, 0, (gridbottom - gridheight + .MeasureString("0", tfont).ToSize.Height) \ 2 + gridheight)
+                .DrawString("Torsional", tfont, tbrush, 0, (gridbottom - gridtop - 3 * .MeasureString("0", tfont).ToSize.Height) \ 2 + gridtop)
+                .DrawString("Elasticity", tfont, tbrush, 0, (gridbottom - gridtop - .MeasureString("0", tfont).ToSize.Height) \ 2 + gridtop)
+                .DrawString("(kg/mm)", tfont, tbrush, 0, (gridbottom - gridtop + .MeasureString("0", tfont).ToSize.Height) \ 2 + gridtop)
 
                 'Ymax 
-                .DrawString(CStr(TEMax), tfont, tbrush, gridleft, gridheight, rtlformat)
+                .DrawString(CStr(TEMax), tfont, tbrush, gridleft, gridtop, rtlformat)
                 'Ymin 
-                .DrawString(CStr(TDiv), tfont, tbrush, gridleft, gridbottom - .MeasureString("0", tfont).ToSize.Height, rtlformat)
+                .DrawString(CStr(TEMin), tfont, tbrush, gridleft, gridbottom - .MeasureString("0", tfont).ToSize.Height, rtlformat)
                 ' xaxis label
-                .DrawString("Torsional Stiffness (mkg/deg)", tfont, tbrush, (gridwidth - gridleft - .MeasureString("Torsional Stiffness (mkg/deg)", tfont).ToSize.Width) \ 2 + gridleft, gridbottom + 3)
+                .DrawString("Torsional Stiffness (mkg/deg)", tfont, tbrush, (gridright - gridleft - .MeasureString("Torsional Stiffness (mkg/deg)", tfont).ToSize.Width) \ 2 + gridleft, gridbottom + 3)
 
                 'Xmin 
                 .DrawString("0", tfont, tbrush, gridleft, gridbottom + 2)
                 'Xmax
-                .DrawString(CStr(Tgridmajor), tfont, tbrush, gridwidth, gridbottom + 2, rtlformat)
+                .DrawString(CStr(TSMax), tfont, tbrush, gridright, gridbottom + 2, rtlformat)
 
                 If Common.CDblEx(lblSpokeLeftLength.Text) > 0.0# And Common.CDblEx(lblSpokeRightLength.Text) > 0.0# Then
                     ' Both arrays are sized from the left lacing list, and the loop reads the
@@ -391,33 +389,33 @@ Partial Friend Class frmWheelMaker
                     ' only right when both lists hold the same patterns, which LoadSpokes
                     ' ensures by filling both from the same CrossPatterns node. With fewer
                     ' than two patterns, DrawLines throws and the handler below reports it.
-                    ReDim ZeroLine(cboSpokeLeftLacingPattern.Items.Count - 1)
-                    ReDim TGrooveZeroLine(cboSpokeLeftLacingPattern.Items.Count - 1)
+                    ReDim leftcurve(cboSpokeLeftLacingPattern.Items.Count - 1)
+                    ReDim rightcurve(cboSpokeLeftLacingPattern.Items.Count - 1)
                     For i = 0 To cboSpokeLeftLacingPattern.Items.Count - 1
                         ' The item data holds crosses times 100. For example, 300 gives 3
                         ' crosses.
                         cross = Common.CDblEx(CStr(Common.GetItemDataEx(cboSpokeLeftLacingPattern, i))) / 100
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity at this length 
-                        r = _wm.TorsionalElasticity(_wm.SpokeLength(x, Common.CDblEx(lblHubALeftValue.Text), Common.CDblEx(lblHubDLeftValue.Text) - _wm.AsymmetricalOffset, cross, Common.CIntEx(cboSpokeCount.Tag)), Common.CDblEx(cboSpokeDiameter.Tag))
-                        ' This maps elasticity linearly so that TDiv sits at gridbottom and
-                        ' TEMax at gridheight. With gridbottom 200, gridheight 4, TDiv 40,
+                        r = _wm.TorsionalElasticity(_wm.SpokeLength(rimdiameter, Common.CDblEx(lblHubALeftValue.Text), Common.CDblEx(lblHubDLeftValue.Text) - _wm.AsymmetricalOffset, cross, Common.CIntEx(cboSpokeCount.Tag)), Common.CDblEx(cboSpokeDiameter.Tag))
+                        ' This maps elasticity linearly so that TEMin sits at gridbottom and
+                        ' TEMax at gridtop. With gridbottom 200, gridtop 4, TEMin 40,
                         ' TEMax 140 and r 90, Y = 200 - 196 * 50 / 100 = 102.
-                        ZeroLine(i).Y = gridbottom - ((gridbottom - gridheight) * CSng(r - TDiv) / (TEMax - TDiv))
+                        leftcurve(i).Y = gridbottom - ((gridbottom - gridtop) * CSng(r - TEMin) / (TEMax - TEMin))
                         _wm.Error_Code = 0 'clear error flag
-                        ' Stiffness is plotted as a fraction of Tgridmajor across the plot.
-                        ' With gridleft 60, gridwidth 296 and stiffness half of Tgridmajor, X
+                        ' Stiffness is plotted as a fraction of TSMax across the plot.
+                        ' With gridleft 60, gridright 296 and stiffness half of TSMax, X
                         ' = 60 + 236 * 0.5 = 178.
-                        ZeroLine(i).X = gridleft + ((gridwidth - gridleft) * CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubALeftValue.Text), cross, Common.CIntEx(cboSpokeCount.Tag), r) / Tgridmajor))
-                        'now do the same for TGrooveZeroLine
+                        leftcurve(i).X = gridleft + ((gridright - gridleft) * CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubALeftValue.Text), cross, Common.CIntEx(cboSpokeCount.Tag), r) / TSMax))
+                        'now do the same for rightcurve
 
                         _wm.Error_Code = 0 'clear error flag and get torsional elasticity at this length 
-                        r = _wm.TorsionalElasticity(_wm.SpokeLength(x, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) + _wm.AsymmetricalOffset, cross, Common.CIntEx(cboSpokeCount.Tag)), Common.CDblEx(cboSpokeDiameter.Tag))
-                        TGrooveZeroLine(i).Y = gridbottom - ((gridbottom - gridheight) * CSng(r - TDiv) / (TEMax - TDiv))
+                        r = _wm.TorsionalElasticity(_wm.SpokeLength(rimdiameter, Common.CDblEx(lblHubARightValue.Text), Common.CDblEx(lblHubDRightValue.Text) + _wm.AsymmetricalOffset, cross, Common.CIntEx(cboSpokeCount.Tag)), Common.CDblEx(cboSpokeDiameter.Tag))
+                        rightcurve(i).Y = gridbottom - ((gridbottom - gridtop) * CSng(r - TEMin) / (TEMax - TEMin))
                         _wm.Error_Code = 0 'clear error flag
-                        TGrooveZeroLine(i).X = gridleft + ((gridwidth - gridleft) * CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubARightValue.Text), cross, Common.CIntEx(cboSpokeCount.Tag), r) / Tgridmajor))
+                        rightcurve(i).X = gridleft + ((gridright - gridleft) * CSng(_wm.TorsionalStiffness(Common.CDblEx(lblHubARightValue.Text), cross, Common.CIntEx(cboSpokeCount.Tag), r) / TSMax))
                     Next
-                    .DrawLines(greenpen, ZeroLine)
-                    .DrawLines(redpen, TGrooveZeroLine)
+                    .DrawLines(greenpen, leftcurve)
+                    .DrawLines(redpen, rightcurve)
 
 
                     'Draw the point X = Torsional Stiffness at Y = Datum Torsional Elasticity
@@ -425,13 +423,13 @@ Partial Friend Class frmWheelMaker
                     ' The -4 offsets start an 8 pixel diagonal centred on the current value.
                     ' Together with the second stroke drawn at the end, this forms an X
                     ' marker.
-                    TELineEnd(0).Y = gridbottom - 4 - ((gridbottom - gridheight) * (CSng(Common.CDblEx(lblSpokeLeftTorsionalElasticity.Text)) - TDiv) / (TEMax - TDiv))
+                    TELineEnd(0).Y = gridbottom - 4 - ((gridbottom - gridtop) * (CSng(Common.CDblEx(lblSpokeLeftTorsionalElasticity.Text)) - TEMin) / (TEMax - TEMin))
                     _wm.Error_Code = 0 'clear error flag
-                    TELineEnd(0).X = gridleft - 4 + ((gridwidth - gridleft) * CSng(Common.CDblEx(lblSpokeLeftTorsionalStiffness.Text)) / Tgridmajor)
+                    TELineEnd(0).X = gridleft - 4 + ((gridright - gridleft) * CSng(Common.CDblEx(lblSpokeLeftTorsionalStiffness.Text)) / TSMax)
                     _wm.Error_Code = 0 'clear error flag
-                    TELineEnd2(0).Y = gridbottom - 4 - ((gridbottom - gridheight) * (CSng(Common.CDblEx(lblSpokeRightTorsionalElasticity.Text)) - TDiv) / (TEMax - TDiv))
+                    TELineEnd2(0).Y = gridbottom - 4 - ((gridbottom - gridtop) * (CSng(Common.CDblEx(lblSpokeRightTorsionalElasticity.Text)) - TEMin) / (TEMax - TEMin))
                     _wm.Error_Code = 0 'clear error flag
-                    TELineEnd2(0).X = gridleft - 4 + ((gridwidth - gridleft) * CSng(Common.CDblEx(lblSpokeRightTorsionalStiffness.Text)) / Tgridmajor)
+                    TELineEnd2(0).X = gridleft - 4 + ((gridright - gridleft) * CSng(Common.CDblEx(lblSpokeRightTorsionalStiffness.Text)) / TSMax)
 
                     TELineEnd(1).Y = TELineEnd(0).Y + 8
                     TELineEnd(1).X = TELineEnd(0).X + 8
@@ -454,7 +452,7 @@ Partial Friend Class frmWheelMaker
 
                     ' The right label moves above its marker unless its current position minus
                     ' its height is already above the top of the plot.
-                    If Not (TEText2.Y - .MeasureString(cboSpokeRightLacingPattern.Text, tfont).ToSize.Height < gridheight) Then
+                    If Not (TEText2.Y - .MeasureString(cboSpokeRightLacingPattern.Text, tfont).ToSize.Height < gridtop) Then
                         TEText2.Y = TEText2.Y - 8 - .MeasureString(cboSpokeRightLacingPattern.Text, tfont).ToSize.Height
                     End If
                     ' Now check to see if the string will fit into the Y Axis
@@ -481,13 +479,9 @@ Partial Friend Class frmWheelMaker
                     ' Moving point 0 down 8 and point 1 up 8 turns the first diagonal into the
                     ' opposite one, which completes the X.
                     TELineEnd(0).Y = TELineEnd(0).Y + 8
-                    TELineEnd(0).X = TELineEnd(0).X
                     TELineEnd2(0).Y = TELineEnd2(0).Y + 8
-                    TELineEnd2(0).X = TELineEnd2(0).X
                     TELineEnd(1).Y = TELineEnd(1).Y - 8
-                    TELineEnd(1).X = TELineEnd(1).X
                     TELineEnd2(1).Y = TELineEnd2(1).Y - 8
-                    TELineEnd2(1).X = TELineEnd2(1).X
                     .DrawLines(tpen, TELineEnd)
                     .DrawLines(tpen, TELineEnd2)
                 End If
