@@ -1,9 +1,6 @@
 Option Strict On
 Option Explicit On 
 
-Imports System.Windows.Forms
-Imports System.Drawing.Bitmap
-Imports System.Drawing.Image
 Imports System.IO
 Imports System.Xml
 

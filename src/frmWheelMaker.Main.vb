@@ -1,9 +1,3 @@
-#Region " Imports"
-
-Imports Microsoft.Win32
-
-#End Region
-
 Partial Friend Class frmWheelMaker
     Inherits System.Windows.Forms.Form
 

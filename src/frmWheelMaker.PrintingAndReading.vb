@@ -2,7 +2,6 @@ Option Strict On
 Option Explicit On
 
 Imports System.Text
-Imports System.ComponentModel
 Imports System.Drawing.Printing
 
 Partial Friend Class frmWheelMaker

@@ -1,11 +1,6 @@
 Option Strict On
 Option Explicit On 
 
-Imports System.IO
-Imports System.Xml
-Imports System.Drawing.Printing
-Imports System.Security.Cryptography
-
 Partial Friend Class frmWheelMaker
     Inherits System.Windows.Forms.Form
 
