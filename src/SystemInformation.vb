@@ -91,10 +91,6 @@ Friend Class SystemInformation
 
 #End Region
 
-#Region "Enum's"
-
-#End Region
-
 #Region "Structures"
 
     Friend Structure SYSTEM_INFO
